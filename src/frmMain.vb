@@ -56,11 +56,11 @@ Public Class frmMain
         Dim data(64) As Byte
         If Not SerialPort1.IsOpen Then
             Try
-                ' The timer is stopped before the port opens, so only the serial handler moves the
+                ' The timer is stopped once the port opens, so only the serial handler moves the
                 ' status history while connected. It is restarted after the port closes.
-                Timer1.Enabled = False
                 SerialPort1.PortName = Me.comboSIO1.Text
                 SerialPort1.Open()     'シリアルポートを開く
+                Timer1.Enabled = False
             Catch ex As IO.IOException
                 MsgBox("エラー！シリアルポート" & _
                        SerialPort1.PortName & _
@@ -69,6 +69,11 @@ Public Class frmMain
             Catch ex As UnauthorizedAccessException
                 MsgBox("エラー！シリアルポート" & _
                        SerialPort1.PortName & _
+                       "のオープンに失敗しました。", _
+                       MsgBoxStyle.Information)
+            Catch ex As ArgumentException
+                MsgBox("エラー！シリアルポート" & _
+                       Me.comboSIO1.Text & _
                        "のオープンに失敗しました。", _
                        MsgBoxStyle.Information)
 
@@ -135,8 +140,8 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Runs for each batch of incoming data. Only a 65 byte gets a reply, so every request produces
-    ''' exactly one command byte, plus three arm bytes when the status is 99.
+    ''' Runs for each batch of incoming data. Every byte of the batch is read in turn, and each 65 byte gets
+    ''' a reply: exactly one command byte, plus three arm bytes when the status is 99.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
@@ -158,66 +163,68 @@ Public Class frmMain
         '変数宣言
         Dim data(64) As Byte, data2(64) As Byte
 
-        ' Only one byte is taken per event. Anything left in the buffer waits for a later event.
-        SerialPort1.Read(data, 0, 1)
+        ' One byte is taken at a time until the buffer is empty, so each request in a batch is answered.
+        Do
+            SerialPort1.Read(data, 0, 1)
 
-        If data(0) = 65 Then
+            If data(0) = 65 Then
 
-            ' Shifts the history so that status2 and status1 hold the two earlier requests before
-            ' status0 is refreshed.
-            Values.joypad_status2 = Values.joypad_status1
-            Values.joypad_status1 = Values.joypad_status0
+                ' Shifts the history so that status2 and status1 hold the two earlier requests before
+                ' status0 is refreshed.
+                Values.joypad_status2 = Values.joypad_status1
+                Values.joypad_status1 = Values.joypad_status0
 
-            Dim arm_dx As Single, arm_dy As Single, arm_dz As Single, Lx As Single, Ly As Single
+                Dim arm_dx As Single, arm_dy As Single, arm_dz As Single, Lx As Single, Ly As Single
 
-            clPadStatus.getcmd(Values.joypad_status0, Lx, Ly, arm_dx, arm_dy, arm_dz)
+                clPadStatus.getcmd(Values.joypad_status0, Lx, Ly, arm_dx, arm_dy, arm_dz)
 
-            data(0) = Values.joypad_status0
+                data(0) = Values.joypad_status0
 
-            ' Stick codes 9 to 12 go out as 1, 2, 7 and 8. Every other status is sent unchanged,
-            ' so it has to fit in a Byte (0 to 255).
-            If Values.joypad_status0 = 9 Then
-                data(0) = 1
+                ' Stick codes 9 to 12 go out as 1, 2, 7 and 8. Every other status is sent unchanged,
+                ' so it has to fit in a Byte (0 to 255).
+                If Values.joypad_status0 = 9 Then
+                    data(0) = 1
+                End If
+
+                If Values.joypad_status0 = 10 Then
+                    data(0) = 2
+                End If
+
+                If Values.joypad_status0 = 11 Then
+                    data(0) = 7
+                End If
+
+                If Values.joypad_status0 = 12 Then
+                    data(0) = 8
+                End If
+
+                ' If the same stick code from 9 to 12 is read on three requests in a row, 0 is sent
+                ' instead of the remapped byte. For example, 11, 11, 11 sends 0, while 12, 11 sends 7.
+                If (Values.joypad_status0 = Values.joypad_status1) And (Values.joypad_status1 = Values.joypad_status2) And Values.joypad_status0 >= 9 And Values.joypad_status0 <= 12 Then
+                    data(0) = 0
+                End If
+
+                SerialPort1.Write(data, 0, 1)
+
+
+                ' After status 99, the arm values follow the command byte as three single bytes in the
+                ' order dx, dy, dz. Each one has to lie between 0 and 255.
+                If Values.joypad_status0 = 99 Then
+
+                    System.Threading.Thread.Sleep(2)
+
+                    data(0) = arm_dx
+                    data(1) = arm_dy
+                    data(2) = arm_dz
+
+                    For k = 0 To 2
+                        SerialPort1.Write(data, k, 1)
+                    Next
+
+                End If
+
             End If
-
-            If Values.joypad_status0 = 10 Then
-                data(0) = 2
-            End If
-
-            If Values.joypad_status0 = 11 Then
-                data(0) = 7
-            End If
-
-            If Values.joypad_status0 = 12 Then
-                data(0) = 8
-            End If
-
-            ' If the same stick code from 9 to 12 is read on three requests in a row, 0 is sent
-            ' instead of the remapped byte. For example, 11, 11, 11 sends 0, while 12, 11 sends 7.
-            If (Values.joypad_status0 = Values.joypad_status1) And (Values.joypad_status1 = Values.joypad_status2) And Values.joypad_status0 >= 9 And Values.joypad_status0 <= 12 Then
-                data(0) = 0
-            End If
-
-            SerialPort1.Write(data, 0, 1)
-
-
-            ' After status 99, the arm values follow the command byte as three single bytes in the
-            ' order dx, dy, dz. Each one has to lie between 0 and 255.
-            If Values.joypad_status0 = 99 Then
-
-                System.Threading.Thread.Sleep(2)
-
-                data(0) = arm_dx
-                data(1) = arm_dy
-                data(2) = arm_dz
-
-                For k = 0 To 2
-                    SerialPort1.Write(data, k, 1)
-                Next
-
-            End If
-
-        End If
+        Loop While SerialPort1.BytesToRead > 0
 
     End Sub
 

@@ -66,4 +66,22 @@ Public Class PadTests
                      {form.lblLX.Text, form.lblLY.Text, form.lblArm_dx.Text, form.lblArm_dy.Text, form.lblArm_dz.Text})
     End Sub
 
+    <Fact>
+    Public Sub ConnectToABadPortShowsTheErrorAndKeepsTheDisplayRunning()
+        SetPad("X=1")
+        Dim form As frmMain = pen4v3_vb3.My.Forms.frmMain
+        form.Show()
+        ' Closes the error box, which runs its own message loop.
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList().ForEach(Sub(f) f.Close())
+        closer.Start()
+        For Each name In {"", "/dev/nosuch"}
+            form.comboSIO1.Text = name
+            form.btnComswitch.PerformClick()
+            Assert.True(form.Timer1.Enabled)
+            Assert.Equal(Values.org_back_color, form.btnComswitch.BackColor)
+        Next
+        closer.Dispose()
+    End Sub
+
 End Class
