@@ -58,7 +58,7 @@ Namespace Microsoft.Xna.Framework.Input
 
         Public Shared Function GetState(ByVal playerIndex As PlayerIndex) As GamePadState
             Dim state As New GamePadState
-            If playerIndex <> PlayerIndex.One OrElse Not File.Exists("pad.txt") Then Return state
+            If Not File.Exists("pad.txt") Then Return state
 
             Dim values As New Dictionary(Of String, Single)(StringComparer.OrdinalIgnoreCase)
             For Each line As String In File.ReadAllLines("pad.txt")
