@@ -27,7 +27,7 @@ Public Class frmMain
     'joystick 
     'ufc = 65, ufd = 66, ufe = 67, uff = 68, ufn = 78, ufs = 83, ufc_n = 98, ufd_n = 99, ufe_n = 100, uff_n = 101, ufn_n = 110, ufs_n = 115, X = 120, XX = 88, OO = 79, #= 35, O = 111, _ = 95, = = 61, - = 45
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         '----------------------------
         '     ***JOYSTICK1 ***
         '----------------------------
