@@ -10,7 +10,6 @@ Public Class Values
     ''' Until this runs, both colours are Color.Empty.
     ''' </summary>
     Public Shared Sub inits()
-        Dim PtrThis As New Values
         ' Reading My.Forms.frmMain creates the default form instance if none exists yet.
         org_back_color = My.Forms.frmMain.btnComswitch.BackColor
         active_button_color = Color.YellowGreen

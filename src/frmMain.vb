@@ -42,7 +42,7 @@ Public Class frmMain
 
         Timer1.Enabled = True
 
-        Dim portList(32) As String
+        Dim portList() As String
 
         portList = SerialPort.GetPortNames()
 
@@ -53,7 +53,6 @@ Public Class frmMain
     End Sub
 
     Private Sub btnComswitch_Click(sender As System.Object, e As System.EventArgs) Handles btnComswitch.Click
-        Dim data(64) As Byte
         If Not SerialPort1.IsOpen Then
             Try
                 ' The timer is stopped once the port opens, so only the serial handler moves the
@@ -161,7 +160,7 @@ Public Class frmMain
         'ヘッダ検出
 
         '変数宣言
-        Dim data(64) As Byte, data2(64) As Byte
+        Dim data(64) As Byte
 
         ' One byte is taken at a time until the buffer is empty, so each request in a batch is answered.
         Do
